@@ -41,19 +41,19 @@ Public Class FormOption
             .ValueMember = "type"
             Dim list = {
                 New With {
-                    .type = Setting.SystemParameter.TaskTrayParameter.IconParameter.Types.Main,
+                    .type = Setting.SystemParameter.TaskTrayParameter.IconParameter.Types.Steam,
                     .caption = Setting.SystemParameter.TaskTrayParameter.IconParameter.GetName(.type),
                     .image = Setting.SystemParameter.TaskTrayParameter.IconParameter.GetImage(.type)},
                 New With {
-                    .type = Setting.SystemParameter.TaskTrayParameter.IconParameter.Types.Reversal,
+                    .type = Setting.SystemParameter.TaskTrayParameter.IconParameter.Types.Rise,
                     .caption = Setting.SystemParameter.TaskTrayParameter.IconParameter.GetName(.type),
                     .image = Setting.SystemParameter.TaskTrayParameter.IconParameter.GetImage(.type)},
                 New With {
-                    .type = Setting.SystemParameter.TaskTrayParameter.IconParameter.Types.Tentative,
+                    .type = Setting.SystemParameter.TaskTrayParameter.IconParameter.Types.Macho,
                     .caption = Setting.SystemParameter.TaskTrayParameter.IconParameter.GetName(.type),
                     .image = Setting.SystemParameter.TaskTrayParameter.IconParameter.GetImage(.type)},
                 New With {
-                    .type = Setting.SystemParameter.TaskTrayParameter.IconParameter.Types.Disabled,
+                    .type = Setting.SystemParameter.TaskTrayParameter.IconParameter.Types.Rocket,
                     .caption = Setting.SystemParameter.TaskTrayParameter.IconParameter.GetName(.type),
                     .image = Setting.SystemParameter.TaskTrayParameter.IconParameter.GetImage(.type)}
             }
@@ -296,16 +296,16 @@ Public Class FormOption
                     Select Case True
                         Case rdoDictionaryOrder.Checked
                             .Order =
-                                Setting.SystemParameter.LaunchMenuParameter.SortParameter.OrderTypes.DictionaryOrder
+                                Setting.SystemParameter.LaunchMenuParameter.SortParameter.OrderTypes.Dictionary
                         Case rdoNaturalOrder.Checked
                             .Order =
-                                Setting.SystemParameter.LaunchMenuParameter.SortParameter.OrderTypes.NaturalOrder
+                                Setting.SystemParameter.LaunchMenuParameter.SortParameter.OrderTypes.Natural
                         Case rdoCreateOrder.Checked
                             .Order =
-                                Setting.SystemParameter.LaunchMenuParameter.SortParameter.OrderTypes.CreateDateOrder
+                                Setting.SystemParameter.LaunchMenuParameter.SortParameter.OrderTypes.CreationTime
                         Case rdoWriteOrder.Checked
                             .Order =
-                                Setting.SystemParameter.LaunchMenuParameter.SortParameter.OrderTypes.WriteDateOrder
+                                Setting.SystemParameter.LaunchMenuParameter.SortParameter.OrderTypes.LastWriteTime
                     End Select
                     .Direction =
                         If(rdoDescendingOrder.Checked,
@@ -554,13 +554,13 @@ Public Class FormOption
             With .LaunchMenu
                 With .Sort
                     Select Case .Order
-                        Case Setting.SystemParameter.LaunchMenuParameter.SortParameter.OrderTypes.DictionaryOrder
+                        Case Setting.SystemParameter.LaunchMenuParameter.SortParameter.OrderTypes.Dictionary
                             rdoDictionaryOrder.Checked = True
-                        Case Setting.SystemParameter.LaunchMenuParameter.SortParameter.OrderTypes.NaturalOrder
+                        Case Setting.SystemParameter.LaunchMenuParameter.SortParameter.OrderTypes.Natural
                             rdoNaturalOrder.Checked = True
-                        Case Setting.SystemParameter.LaunchMenuParameter.SortParameter.OrderTypes.CreateDateOrder
+                        Case Setting.SystemParameter.LaunchMenuParameter.SortParameter.OrderTypes.CreationTime
                             rdoCreateOrder.Checked = True
-                        Case Setting.SystemParameter.LaunchMenuParameter.SortParameter.OrderTypes.WriteDateOrder
+                        Case Setting.SystemParameter.LaunchMenuParameter.SortParameter.OrderTypes.LastWriteTime
                             rdoWriteOrder.Checked = True
                     End Select
                     Select Case .Direction

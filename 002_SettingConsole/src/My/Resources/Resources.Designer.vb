@@ -45,5 +45,42 @@ Namespace My.Resources
                 resourceCulture = value
             End Set
         End Property
+        
+        '''<summary>
+        '''  Looks up a localized string similar to 一括実行.
+        '''</summary>
+        Friend ReadOnly Property BatchRunItem() As String
+            Get
+                Return ResourceManager.GetString("BatchRunItem", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string similar to 閉じる.
+        '''</summary>
+        Friend ReadOnly Property CloseItem() As String
+            Get
+                Return ResourceManager.GetString("CloseItem", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string similar to 登録フォルダを開く.
+        '''</summary>
+        Friend ReadOnly Property OpenRegistryDirectoryItem() As String
+            Get
+                Return ResourceManager.GetString("OpenRegistryDirectoryItem", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Drawing.Bitmap.
+        '''</summary>
+        Friend ReadOnly Property TelroTia() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("TelroTia", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
     End Module
 End Namespace
