@@ -35,6 +35,7 @@ Public Class FormOption
         End With
 
         SettingsLoader()
+        If Program.ExitCode = Program.ExitCodeID.PrameterError Then Exit Sub
 
         With cmbIcon
             .DisplayMember = "caption"
@@ -441,7 +442,7 @@ Public Class FormOption
             Me.Text, MessageBoxButtons.OKCancel, MessageBoxIcon.Warning,
             MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.OK Then
             SettingsLoader()
-            Setup()
+            If Program.ExitCode <> Program.ExitCodeID.PrameterError Then Setup()
         End If
     End Sub
     Private Sub btnReset_Click(sender As Object, e As EventArgs) Handles btnReset.Click

@@ -124,7 +124,6 @@ Partial Class StepTimeAdjuster
         Me.lblStatus.Size = New System.Drawing.Size(17, 12)
         Me.lblStatus.TabIndex = 1
         Me.lblStatus.Text = "切"
-        Me.lblStatus.Visible = False
         '
         'StepTimeAdjuster
         '
