@@ -8,7 +8,7 @@ Friend Module Helpers
 
     ''' <summary>
     ''' Runs action while a timer hands each newest visible form to answer, once, and returns the
-    ''' texts of the message boxes among them.
+    ''' texts of the message boxes, or the type names of other forms.
     ''' </summary>
     Function WhileDialogs(answer As Action(Of Form), action As Action) As List(Of String)
         Dim messages As New List(Of String)
@@ -19,7 +19,7 @@ Friend Module Helpers
                     Dim top As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault()
                     If top Is Nothing OrElse Not top.Visible OrElse Not handled.Add(top) Then Exit Sub
                     Dim text As FieldInfo = top.GetType().GetField("msgbox_text", Hidden)
-                    If text IsNot Nothing Then messages.Add(CStr(text.GetValue(top)))
+                    messages.Add(If(text Is Nothing, top.GetType().Name, CStr(text.GetValue(top))))
                     answer(top)
                 End Sub
             timer.Start()

@@ -35,7 +35,6 @@ Public Class FormOption
         End With
 
         SettingsLoader()
-        If Program.ExitCode = Program.ExitCodeID.PrameterError Then Exit Sub
 
         With cmbIcon
             .DisplayMember = "caption"
@@ -442,7 +441,7 @@ Public Class FormOption
             Me.Text, MessageBoxButtons.OKCancel, MessageBoxIcon.Warning,
             MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.OK Then
             SettingsLoader()
-            If Program.ExitCode <> Program.ExitCodeID.PrameterError Then Setup()
+            Setup()
         End If
     End Sub
     Private Sub btnReset_Click(sender As Object, e As EventArgs) Handles btnReset.Click
