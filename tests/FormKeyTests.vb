@@ -12,6 +12,7 @@ Public Class FormKeyTests
 
     <Fact> Public Sub TheRightDialAndPasswordAnswerOK()
         Using box As FormKey = Open(DialAndPassword, False)
+            Assert.True(box.dbtnDial.Visible AndAlso box.txtPassword.Visible)
             Wheel(box.dbtnDial, 240)
             Wheel(box.dbtnDial, -120)
             box.txtPassword.Text = "pw"

@@ -17,10 +17,12 @@ Namespace KeyInputBox
             lblMessage.Text = message
             dbtnDial.SlipWheel = mouseWheel.SlipWheelMode
             dbtnDial.RollSeparateTime = mouseWheel.RollSeparateTime
-            lblDial.Visible = (key.Dial <> "")
-            dbtnDial.Visible = lblDial.Visible
-            lblPassword.Visible = (key.Password <> "")
-            txtPassword.Visible = lblPassword.Visible
+            Dim hasDial As Boolean = (key.Dial <> "")
+            Dim hasPassword As Boolean = (key.Password <> "")
+            lblDial.Visible = hasDial
+            dbtnDial.Visible = hasDial
+            lblPassword.Visible = hasPassword
+            txtPassword.Visible = hasPassword
         End Sub
 
         Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
