@@ -46,17 +46,27 @@ Public Class FormOptionTests
         If console Is Nothing Then f.DialogResult = DialogResult.OK Else console.btnCancel.PerformClick()
     End Sub
 
+    ''' <summary>
+    ''' Runs Program.Main once the mutexes of earlier runs in this process are finalized, as they
+    ''' would be with their processes.
+    ''' </summary>
+    Private Function RunMain(answer As Action(Of Form)) As Integer
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        Dim code As Integer
+        Messages = WhileDialogs(answer, Sub() code = Program.Main())
+        Return code
+    End Function
+
     <Fact> Public Sub MainShowsTheDirectStartNoticeThenTheSavedSettingsAndCancelReturnsZero()
         Save(Sub(p) p.TaskTray.Icon.Title = "saved")
         SetCommandLine()
         Dim shown As String = Nothing
-        Dim code As Integer = -99
-        Messages = WhileDialogs(
+        Dim code As Integer = RunMain(
             Sub(f)
                 If TypeOf f Is FormOption Then shown = DirectCast(f, FormOption).txtTitle.Text & DirectCast(f, FormOption).TabControl1.TabCount
                 OKThenCancel(f)
-            End Sub,
-            Sub() code = Program.Main())
+            End Sub)
         Assert.Contains("再起動", Messages(0))
         Assert.Equal("saved5", shown)
         Assert.Equal(0, code)
@@ -64,8 +74,7 @@ Public Class FormOptionTests
 
     <Fact> Public Sub ASecondCopyWarnsAndReturnsMinusOne()
         Using held As New Threading.Mutex(True, SettingConsole.My.MyProject.Application.Info.ProductName)
-            Dim code As Integer
-            Messages = WhileDialogs(AddressOf OKThenCancel, Sub() code = Program.Main())
+            Dim code As Integer = RunMain(AddressOf OKThenCancel)
             Assert.Equal({"既に起動しています。"}, Messages)
             Assert.Equal(-1, code)
         End Using
@@ -93,8 +102,7 @@ Public Class FormOptionTests
 
     <Fact> Public Sub ValuesThatBreakTheConsoleAreListedAndMainReturnsMinusTwo()
         Save(Sub(p) p.LaunchMenu.MenuBuild.RecursiveCallMax = -1)
-        Dim code As Integer
-        Messages = WhileDialogs(AddressOf OKThenCancel, Sub() code = Program.Main())
+        Dim code As Integer = RunMain(AddressOf OKThenCancel)
         Assert.Contains("ランチメニュー" & vbCrLf & vbTab & "構築" & vbCrLf & vbTab & vbTab & "再帰呼出限界深度", Messages.Single())
         Assert.Equal(Program.ExitCodeID.PrameterError, CType(code, Program.ExitCodeID))
     End Sub
