@@ -68,7 +68,7 @@ Namespace DialButton
                 Next
             ElseIf e.Delta <> 0 Then
                 ' A turn in the same direction while the last step is still open joins it.
-                If Not (SlipWatch.IsRunning AndAlso SlipWatch.ElapsedMilliseconds < RollSeparateTime AndAlso _StepPattern.EndsWith(direction)) Then AddStep(direction)
+                If Not (SlipStepOpen AndAlso _StepPattern.EndsWith(direction)) Then AddStep(direction)
                 SlipWatch.Restart()
                 SlipTimer.Interval = RollSeparateTime
                 SlipTimer.Stop()
@@ -107,7 +107,7 @@ Namespace DialButton
                 Dim stepColor As Color = If(i Mod 2 = 0, StepColor1, StepColor2)
                 If StepMaxLength <= _StepPattern.Length Then
                     stepColor = CautionColor
-                ElseIf i = _StepPattern.Length - 1 AndAlso SlipWatch.IsRunning AndAlso SlipWatch.ElapsedMilliseconds < RollSeparateTime Then
+                ElseIf i = _StepPattern.Length - 1 AndAlso SlipStepOpen Then
                     stepColor = AttentionColor
                 End If
                 TextRenderer.DrawText(pevent.Graphics, _StepPattern(i), Font, New Rectangle(x, 0, widths(i), ClientSize.Height), stepColor, TextFormatFlags.NoPadding Or TextFormatFlags.VerticalCenter)
@@ -115,6 +115,15 @@ Namespace DialButton
             Next
         End Sub
 #End Region
+
+        ''' <summary>
+        ''' True while the last wheel step in slip mode still takes further turns.
+        ''' </summary>
+        Private ReadOnly Property SlipStepOpen As Boolean
+            Get
+                Return SlipWatch.IsRunning AndAlso SlipWatch.ElapsedMilliseconds < RollSeparateTime
+            End Get
+        End Property
 
         ''' <summary>
         ''' StepMaxLength に達したステップは受け付けない。
