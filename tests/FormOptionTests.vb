@@ -121,6 +121,7 @@ Public Class FormOptionTests
         Assert.NotNull(form.picImage.Image)
         Assert.Equal(63, form.txtTitle.MaxLength)
         Assert.True(form.staHover.lblStatus.Visible)
+        Assert.InRange(form.staHover.lblUnit1.Left, form.staHover.Panel1.Right, form.staHover.nudInterval.Left)
         Assert.Equal({3000, 100}, {form.staClose.Time, form.staClose.Interval})
         Assert.Equal(Color.FromArgb(64, 1, 2, 3).ToArgb(), form.cbxClose.Color.ToArgb())
         form.cmbIcon.SelectedIndex = 1

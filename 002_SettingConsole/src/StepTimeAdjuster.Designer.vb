@@ -91,7 +91,7 @@ Partial Class StepTimeAdjuster
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 45.0!))
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
-        Me.TableLayoutPanel1.Controls.Add(Me.lblUnit1, 0, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.lblUnit1, 1, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.lblUnit2, 3, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.nudInterval, 2, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.Panel1, 0, 0)
