@@ -341,6 +341,7 @@ Public Class FormOption
         Catch ex As Exception
             MessageBox.Show("システム設定の保存中に例外が発生しました。" + vbCrLf + vbCrLf + ex.Message,
                 Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
 
         If fSettingKey Then
