@@ -51,7 +51,9 @@ Public Class ColorBox
         Using mGraphics As Graphics = Graphics.FromImage(Chip)
             Dim mRectangle As New Rectangle(0, 0, Chip.Width - 1, Chip.Height - 1)
             ' The swatch is drawn opaque whatever the alpha value.
-            mGraphics.FillRectangle(New SolidBrush(Color.FromArgb(RGB Or &HFF000000)), mRectangle)
+            Using mBrush As New SolidBrush(Color.FromArgb(RGB Or &HFF000000))
+                mGraphics.FillRectangle(mBrush, mRectangle)
+            End Using
             mGraphics.DrawRectangle(Pens.Black, mRectangle)
         End Using
         btnPicker.Image = Chip
@@ -59,6 +61,9 @@ Public Class ColorBox
 
     Private Sub btnPicker_SizeChanged(sender As Object, e As EventArgs) Handles btnPicker.SizeChanged
         With btnPicker
+            ' The button lets go of the old swatch before it is disposed.
+            .Image = Nothing
+            Chip?.Dispose()
             ' With the default 96x21 button, the swatch is 32x10.
             Chip = New Bitmap(.Width \ 3, .Height \ 2)
         End With
