@@ -78,6 +78,8 @@ Imports System.Xml.Serialization
         Public Shared Function JustifyPathCheck(ByRef path As String) As String
             Try
                 path = path.Trim.TrimEnd(IO.Path.DirectorySeparatorChar).TrimEnd()
+                ' A drive root keeps its separator: "C:" alone is that drive's current folder.
+                If path.EndsWith(IO.Path.VolumeSeparatorChar) Then path += IO.Path.DirectorySeparatorChar
                 If (String.IsNullOrWhiteSpace(path) OrElse (-1 < path.IndexOfAny(IO.Path.GetInvalidPathChars))) Then Return "ランチメニュー登録フォルダのパスが不正です。"
                 ' GetFullPath can throw on malformed paths. The Catch below turns that into a
                 ' message.
@@ -85,7 +87,7 @@ Imports System.Xml.Serialization
                 ' \\server\share paths are rejected, while drive-letter paths pass.
                 If (New Uri(path).IsUnc) Then Return $"ランチメニュー登録フォルダのパスは、UNCに対応していません。{Environment.NewLine}ネットワークに配置したい場合は、ローカルにマウントする必要があります。"
             Catch ex As Exception
-                Return $"ランチメニュー登録フォルダのパスで問題が発生しました。{New String(Environment.NewLine, 2)}{ex.Message}"
+                Return $"ランチメニュー登録フォルダのパスで問題が発生しました。{Environment.NewLine}{Environment.NewLine}{ex.Message}"
             End Try
             Return Nothing
         End Function
