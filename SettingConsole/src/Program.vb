@@ -18,11 +18,9 @@ Module Program
     ''' アプリケーションのエントリーポイント
     ''' </summary>
     Function Main() As Integer
-        Dim IsAlreadyLaunched As Boolean
-        ' IsAlreadyLaunched receives True only when this call created the named mutex, so False
-        ' means another copy already holds it.
-        Dim appMutex As New Threading.Mutex(True, My.Application.Info.ProductName, IsAlreadyLaunched)
-        If Not IsAlreadyLaunched Then
+        Dim createdNew As Boolean
+        Dim appMutex As New Threading.Mutex(True, My.Application.Info.ProductName, createdNew)
+        If Not createdNew Then
             MessageBox.Show("既に起動しています。", IO.Path.GetFileName(Application.ExecutablePath), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             ExitCode = ExitCodeID.DoubleBoot
         Else
