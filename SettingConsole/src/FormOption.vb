@@ -1,6 +1,6 @@
 Public Class FormOption
 
-    Private Sub FormSetup_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub FormOption_Load(sender As Object, e As EventArgs) Handles Me.Load
         With My.Application
             picIcon.Image = Me.Icon.ToBitmap
             picLogo.Image = My.Resources.Resources.TelroTia
@@ -11,9 +11,9 @@ Public Class FormOption
                 lblCompany.Text = .CompanyName
             End With
 
-            Dim n As Integer = .CommandLineArgs.IndexOf("-title")
-            If -1 < n AndAlso n < .CommandLineArgs.Count - 1 Then
-                Me.Text = String.Format("{0} - {1}", .Info.Title, .CommandLineArgs(n + 1))
+            Dim titleIndex As Integer = .CommandLineArgs.IndexOf("-title")
+            If -1 < titleIndex AndAlso titleIndex < .CommandLineArgs.Count - 1 Then
+                Me.Text = String.Format("{0} - {1}", .Info.Title, .CommandLineArgs(titleIndex + 1))
             Else
                 Me.Text = .Info.Title
                 MessageBox.Show(
@@ -96,24 +96,24 @@ Public Class FormOption
                 String.Format("タスクトレイのアイコンに表示する題名を付けます。{0}※最大{1}文字。{2}※空白文字にすると、アプリ名が表示されます。",
                     sep, txtTitle.MaxLength, sep)
                 )
-            Dim x As String = "・待機時間を0ミリ秒にすることで機能を停止できます。"
+            Dim timerStopNote As String = "・待機時間を0ミリ秒にすることで機能を停止できます。"
             .SetHelpString(staHover,
                 "タスクトレイのアイコンにマウスカーソルを乗せてランチメニューが開くまでの" &
                 "待機時間と、その計測間隔を指定します。" + sep +
-                x +
+                timerStopNote +
                 "タスクトレイのアイコンをクリックして開いてください。"
                 )
             .SetHelpString(staClose,
                 "自動的にランチメニューが閉じられるまでの待機時間と、その計測間隔を指定します。" + sep +
-                x + sep +
+                timerStopNote + sep +
                 "・" + grpHoverPopupper.Text + "した時に作動します。" + sep +
                 "・メニュー上にマウスカーソルがある間は、計測されません。" + sep +
                 "・作動中にキーボード操作を行うと、計測を停止します。"
                 )
 
-            Dim y As String = "{0}時の経過時間を表すゲージ"
-            .SetHelpString(cbxHover, String.Format(cbx, String.Format(y, grpHoverPopupper.Text)))
-            .SetHelpString(cbxClose, String.Format(cbx, String.Format(y, grpAutoCloser.Text)))
+            Dim gaugeFormat As String = "{0}時の経過時間を表すゲージ"
+            .SetHelpString(cbxHover, String.Format(cbx, String.Format(gaugeFormat, grpHoverPopupper.Text)))
+            .SetHelpString(cbxClose, String.Format(cbx, String.Format(gaugeFormat, grpAutoCloser.Text)))
 
             .SetHelpString(txtRegistryPath,
                 "ランチメニューにアイテムを登録・配置するためのフォルダを指定します。" + sep +
@@ -132,9 +132,9 @@ Public Class FormOption
                         ) + " なら、それだけ先読みして構築されるので、深い層へもいちいち待たされません。"
                     )
                 )
-            Dim z As String = "起動と共にランチメニューを構築するようになり"
+            Dim startUpBuildText As String = "起動と共にランチメニューを構築するようになり"
             .SetHelpString(chkStartUpBuild,
-                String.Format("{0}{1}", String.Format(chk, z), sep +
+                String.Format("{0}{1}", String.Format(chk, startUpBuildText), sep +
                     "※スタートアップと併用する場合、OSの起動に影響するかもしれません。"))
             .SetHelpString(chkCloseItem,
                 String.Format("{0}{1}",
@@ -149,14 +149,14 @@ Public Class FormOption
                     String.Format(chk, String.Format("ランチメニューの各層に[{0}]項目が表示され、その層に該当するランチメニュー登録フォルダを開けるようになり",
                         My.Resources.Resources.OpenRegistryDirectoryItem)), ""))
 
-            Dim q As String = "ランチメニューに並ぶアイテムを、{0}""{1}順""にします。"
-            Dim r As String = "名前を基に"
-            .SetHelpString(rdoDictionaryOrder, String.Format(q, r, "辞書"))
-            .SetHelpString(rdoNaturalOrder, String.Format(q, r, "自然") + vbCrLf + "※応答しなくなる場合は、他の並べ順に切り替えてください。")
-            .SetHelpString(rdoCreateOrder, String.Format(q, "", "作成日時"))
-            .SetHelpString(rdoWriteOrder, String.Format(q, "", "変更日時"))
-            .SetHelpString(rdoAscendingOrder, String.Format(q, "", "昇"))
-            .SetHelpString(rdoDescendingOrder, String.Format(q, "", "降"))
+            Dim sortFormat As String = "ランチメニューに並ぶアイテムを、{0}""{1}順""にします。"
+            Dim byName As String = "名前を基に"
+            .SetHelpString(rdoDictionaryOrder, String.Format(sortFormat, byName, "辞書"))
+            .SetHelpString(rdoNaturalOrder, String.Format(sortFormat, byName, "自然") + vbCrLf + "※応答しなくなる場合は、他の並べ順に切り替えてください。")
+            .SetHelpString(rdoCreateOrder, String.Format(sortFormat, "", "作成日時"))
+            .SetHelpString(rdoWriteOrder, String.Format(sortFormat, "", "変更日時"))
+            .SetHelpString(rdoAscendingOrder, String.Format(sortFormat, "", "昇"))
+            .SetHelpString(rdoDescendingOrder, String.Format(sortFormat, "", "降"))
 
             .SetHelpString(chkColorCoded, String.Format(chk, "ランチメニューが種類ごとに着色され"))
             .SetHelpString(cbxDirItemColor, String.Format(cbx, "格納アイテム"))
@@ -180,16 +180,16 @@ Public Class FormOption
                 String.Format("{0}{1}",
                     String.Format(chk, "システムメニューに[裏メニュー]項目が表示され、裏メニューの開示切り替えと現況確認ができるようになり"), ""))
 
-            Dim c As String = Chr(&H8167)
-            Dim l As String = Chr(&H8168)
+            Dim openQuote As String = Chr(&H8167)
+            Dim closeQuote As String = Chr(&H8168)
             .SetHelpString(chkKeyChange,
                 "鍵の 作成・変更・解除 を行いたい時に、チェックを入れます。" + vbCrLf +
                 "その際、既に鍵が設定されている場合は、入力を求められます。" + vbCrLf +
                 "変更を取り止めたい時は、チェックを外してください。" + vbCrLf + vbCrLf +
-                "鍵には、" + String.Concat(c, "ダイヤル", l, "と", c, "合言葉", l, "の2種類があり、両方でも片方だけでも利用できます。", vbCrLf + vbCrLf) +
+                "鍵には、" + String.Concat(openQuote, "ダイヤル", closeQuote, "と", openQuote, "合言葉", closeQuote, "の2種類があり、両方でも片方だけでも利用できます。", vbCrLf + vbCrLf) +
                 "設定した鍵は、裏メニューを開く（ランチメニューの裏アイテムを表示する）時に必要になります。"
                 )
-            .SetHelpString(dbtnNewDial, String.Concat(c, "ダイヤル", l, "は、マウスのホイールの回転パターンを鍵に用います。", vbCrLf,
+            .SetHelpString(dbtnNewDial, String.Concat(openQuote, "ダイヤル", closeQuote, "は、マウスのホイールの回転パターンを鍵に用います。", vbCrLf,
                 "設定する場合は、ここに新しいパターンを、", dbtnNewDial.StepMaxLength, "ステップまでで入力します。", vbCrLf + vbCrLf,
                 "入力には、マウスのホイールまたはキーボードの[Page Up]/[Page Down]キーを使用します。", vbCrLf,
                 "入力を取り消したい時は、クリックしてください。", vbCrLf + vbCrLf,
@@ -197,13 +197,13 @@ Public Class FormOption
                 "※マウスカーソルが乗ると強制的にフォーカスを奪うので、他の項目を操作している時は注意してください。", vbCrLf,
                 "※ホイールについては、[無段ホイール モード]のヘルプも参照してください。"
             ))
-            .SetHelpString(txtNewPassword, String.Concat(c, "合言葉", l, "は、好きなパスワードを鍵に用います。", vbCrLf,
+            .SetHelpString(txtNewPassword, String.Concat(openQuote, "合言葉", closeQuote, "は、好きなパスワードを鍵に用います。", vbCrLf,
                 "設定する場合は、ここに新しい文字列を、半角", txtNewPassword.MaxLength, "文字までで入力します。", vbCrLf + vbCrLf,
                 "※『空欄』のまま確定すると、解除されます。", vbCrLf,
                 "ダイヤルのみの変更であっても、現行の合言葉を再度入力する必要があります。"
             ))
             .SetHelpString(chkSlipWheel, String.Concat(
-                "ダイヤルの入力に、ノッチ（回転時に", c, "カチッカチッ", l, "となる引っ掛かり）がない", vbCrLf, "無段ホイールを使用する場合にチェックを入れます。", vbCrLf,
+                "ダイヤルの入力に、ノッチ（回転時に", openQuote, "カチッカチッ", closeQuote, "となる引っ掛かり）がない", vbCrLf, "無段ホイールを使用する場合にチェックを入れます。", vbCrLf,
                 "また、より手軽に入力したい場合にも有効です。", vbCrLf + vbCrLf,
                 "この設定によって、入力する感覚が以下の様に変化します。", vbCrLf + vbCrLf,
                 "[チェック有り]", vbCrLf,
@@ -248,7 +248,7 @@ Public Class FormOption
                     .Dial = dbtnNewDial.StepPattern,
                     .Password = txtNewPassword.Text
                 }
-                Dim nmws = (Setting.Manager.SystemSettings.SecretMenu.MouseWheel.Copy(chkSlipWheel.Checked))
+                Dim nmws = Setting.Manager.SystemSettings.SecretMenu.MouseWheel.Copy(chkSlipWheel.Checked)
                 Using kf As New KeyInputBox.FormKey(
                     nk, nmws, "鍵が、変更されています。" + vbCrLf + "確認のため、新しい鍵をもう一度入力してください。", True
                 ) With {
@@ -268,7 +268,7 @@ Public Class FormOption
         With Setting.Manager.SystemSettings
             With .TaskTray
                 With .Icon
-                    .Type = CByte(cmbIcon.SelectedValue)
+                    .Type = cmbIcon.SelectedValue
                     .Title = txtTitle.Text
                 End With
                 With .HoverPopupper
@@ -351,7 +351,7 @@ Public Class FormOption
 
             Try
                 Setting.Manager.SettingsSave(
-                    Setting.Manager.keySettingsFileName, Setting.Manager.KeySettings, True, "bak")
+                    Setting.Manager.KeySettingsFileName, Setting.Manager.KeySettings, True, "bak")
             Catch ex As Exception
                 MessageBox.Show("鍵の保存中に例外が発生しました。" + vbCrLf + vbCrLf + ex.Message,
                     Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -497,7 +497,7 @@ Public Class FormOption
             Exit Sub
         End If
         Try
-            Setting.Manager.SettingsLoad(Setting.Manager.keySettingsFileName, Setting.Manager.KeySettings)
+            Setting.Manager.SettingsLoad(Setting.Manager.KeySettingsFileName, Setting.Manager.KeySettings)
         Catch ex As Exception
             MessageBox.Show(
                 "鍵の読み込み・復元中に例外が発生しました。" + vbCrLf +
