@@ -18,8 +18,8 @@ Imports System.Xml.Serialization
         Public Sub New()
             ' These replace the class defaults of 2500 and Orange. Alpha 191 is about 75% opaque,
             ' and the RGB comes from the named colour.
-            HoverPopupper = New TimeMeasureParameter With {.AdjustStep = 50, .Time = 1000, .ActiveColor = New SerializableColor With {.Color = Color.FromArgb(CType(191, Byte), Color.SpringGreen)}}
-            AutoCloser = New TimeMeasureParameter With {.AdjustStep = 50, .Time = 5000, .ActiveColor = New SerializableColor With {.Color = Color.FromArgb(CType(191, Byte), Color.YellowGreen)}}
+            HoverPopupper = New TimeMeasureParameter With {.AdjustStep = 50, .Time = 1000, .ActiveColor = New SerializableColor With {.Color = Color.FromArgb(191, Color.SpringGreen)}}
+            AutoCloser = New TimeMeasureParameter With {.AdjustStep = 50, .Time = 5000, .ActiveColor = New SerializableColor With {.Color = Color.FromArgb(191, Color.YellowGreen)}}
         End Sub
 #Region "タスクトレイアイコンパラメータ"
         <XmlElement("アイコン")> Public Property Icon As New IconParameter
@@ -40,11 +40,11 @@ Imports System.Xml.Serialization
             Public Shared Function GetName(ByVal type As Types) As String
                 ' Choose is 1-based, so enum values 1 to 4 select the matching position. Any other
                 ' value returns Nothing.
-                Return CType(Choose(CType(type, Integer), "立ち上り", "立ち上げ", "持ち上げ", "打ち上げ"), String)
+                Return Choose(type, "立ち上り", "立ち上げ", "持ち上げ", "打ち上げ")
             End Function
             Public Shared Function GetImage(ByVal type As Types) As Bitmap
                 ' The order here must match the Types values and the names in GetName.
-                Return Choose(CType(type, Integer), My.Resources.Steam, My.Resources.Rize, My.Resources.Macho, My.Resources.Rocket)
+                Return Choose(type, My.Resources.Steam, My.Resources.Rize, My.Resources.Macho, My.Resources.Rocket)
             End Function
         End Class
         <XmlElement("ホバー展開")> Public Property HoverPopupper As TimeMeasureParameter
@@ -53,7 +53,7 @@ Imports System.Xml.Serialization
             Public Shared ReadOnly AdjustMax As Integer = 60000
             <XmlElement("調整間隔")> Public Property AdjustStep As Integer = 50
             <XmlElement("時間")> Public Property Time As Integer = 2500
-            <XmlElement("作動色")> Public Property ActiveColor As New SerializableColor With {.Color = Color.FromArgb(CType(191, Byte), Color.Orange)}
+            <XmlElement("作動色")> Public Property ActiveColor As New SerializableColor With {.Color = Color.FromArgb(191, Color.Orange)}
             Public ReadOnly Property Enabled As Boolean
                 Get
                     ' A Time of zero or less turns this timer off.
@@ -141,8 +141,8 @@ Imports System.Xml.Serialization
         <XmlElement("分類")> Public Property Classify As New ClassifyParameter
         Public Class ClassifyParameter
             <XmlElement("色分け")> Public Property ColorCoded As Boolean = True
-            <XmlElement("格納アイテム色")> Public Property DirectoryItemColor As New SerializableColor With {.Color = Color.FromArgb(CType(31, Byte), Color.Yellow)}
-            <XmlElement("実行アイテム色")> Public Property FileItemColor As New SerializableColor With {.Color = Color.FromArgb(CType(95, Byte), Color.White)}
+            <XmlElement("格納アイテム色")> Public Property DirectoryItemColor As New SerializableColor With {.Color = Color.FromArgb(31, Color.Yellow)}
+            <XmlElement("実行アイテム色")> Public Property FileItemColor As New SerializableColor With {.Color = Color.FromArgb(95, Color.White)}
         End Class
 #End Region
         ''' <summary>
@@ -213,7 +213,7 @@ Imports System.Xml.Serialization
                 Catch ex As Exception
                     ' Unparsable or out-of-range text becomes ARGB 0, which is fully transparent
                     ' black.
-                    Me.Color = Color.FromArgb(CType(0, Integer))
+                    Me.Color = Color.FromArgb(0)
                 End Try
             End Set
         End Property
