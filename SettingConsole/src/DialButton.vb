@@ -63,7 +63,7 @@ Namespace DialButton
             MyBase.OnMouseWheel(e)
             Dim direction As Char = If(e.Delta > 0, "↑"c, "↓"c)
             If Not SlipWheel Then
-                For i As Integer = 1 To Math.Abs(e.Delta \ 120)
+                For i As Integer = 1 To Math.Abs(e.Delta \ SystemInformation.MouseWheelScrollDelta)
                     AddStep(direction)
                 Next
             ElseIf e.Delta <> 0 Then
